@@ -51,9 +51,10 @@ Public Class Form1
 
         ' Save it
         Dim filename As String = DataFilename
-        ' This writes a single Key from the form to the same file the list is saved to on close.
-        ' The list itself is not changed.
-        newKey.Save(filename)
+        ' The key takes the place of the one shown and the whole list is written, so the file
+        ' stays a list that the next start reads and the key is kept when the list is saved on close.
+        KeyManager.Items(CurrentKeyindex - 1) = newKey
+        KeyManager.Save(filename)
 
         ' Inform the user
         MsgBox("Lisensen er lagret til " & filename)

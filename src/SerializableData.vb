@@ -21,8 +21,11 @@ Public Class SerializableData
 
         ' Save to temp file
         Dim stream As New FileStream(tmpfilename, FileMode.Create)
-        Me.Save(stream)
-        stream.Close()
+        Try
+            Me.Save(stream)
+        Finally
+            stream.Close()
+        End Try
 
         ' Copy temp file to target file
         file.CopyTo(filename, True) 'True = overwrite existing file
@@ -59,8 +62,12 @@ Public Class SerializableData
         End If
 
         Dim stream As New FileStream(filename, FileMode.Open)
-        Dim result As Object = Load(stream, newType)
-        stream.Close()
+        Dim result As Object
+        Try
+            result = Load(stream, newType)
+        Finally
+            stream.Close()
+        End Try
 
         Return result
 

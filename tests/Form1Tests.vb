@@ -125,7 +125,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub SaveWritesTheShownLicenceAloneAndLeavesTheList()
+    Public Sub SaveWritesTheListWithTheShownLicence()
         WriteKeys("A", "B")
         Dim form = Start()
         Field(form, "ProductKeyTextBox").Text = "XYZ-123"
@@ -141,10 +141,11 @@ Public Class Form1Tests
         CType(Field(form, "SaveButton"), Button).PerformClick()
         timer.Dispose()
 
-        Dim saved = CType(SerializableData.Load(form.DataFilename, GetType(Key)), Key)
-        Assert.Equal("A", saved.ProgramName)
-        Assert.Equal("XYZ-123", saved.ProductKey)
-        Assert.Null(form.KeyManager.Keys(0).ProductKey)
+        ' Read before the window closes, as a start after the program was killed would.
+        Dim saved = CType(SerializableData.Load(form.DataFilename, GetType(KeyManager)), KeyManager)
+        Assert.Equal({"A", "B"}, saved.Keys.Select(Function(k) k.ProgramName).ToArray())
+        Assert.Equal("XYZ-123", saved.Keys(0).ProductKey)
+        Assert.Equal("XYZ-123", form.KeyManager.Keys(0).ProductKey)
     End Sub
 
     <Fact>
