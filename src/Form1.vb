@@ -54,7 +54,7 @@ Public Class Form1
         ' The key takes the place of the one shown and the whole list is written, so the file
         ' stays a list that the next start reads and the key is kept when the list is saved on close.
         KeyManager.Items(CurrentKeyindex - 1) = newKey
-        KeyManager.Save(filename)
+        savechanges()
 
         ' Inform the user
         MsgBox("Lisensen er lagret til " & filename)
