@@ -41,7 +41,7 @@ Public Class Form1
         End Set
     End Property
 
-    Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
 
         ' Create a new key
         Dim newKey As New Key
