@@ -50,14 +50,13 @@ Public Class Form1
         populateKeyFromForm(newKey)
 
         ' Save it
-        Dim filename As String = DataFilename
         ' The key takes the place of the one shown and the whole list is written, so the file
         ' stays a list that the next start reads and the key is kept when the list is saved on close.
         KeyManager.Items(CurrentKeyindex - 1) = newKey
         savechanges()
 
         ' Inform the user
-        MsgBox("Lisensen er lagret til " & filename)
+        MsgBox("Lisensen er lagret til " & DataFilename)
 
     End Sub
 
